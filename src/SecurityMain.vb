@@ -34,7 +34,7 @@ Public Class SecurityMain
 
     Private Sub CreateNewProject()
 
-        Dim objDialog As New ProjectDialog
+        Dim objDialog As New ProjectDialog(-1)
 
         If objDialog.ShowDialog = DialogResult.OK Then
             OpenDialog(objDialog.SelectedPrimaryKey)
@@ -259,6 +259,10 @@ Public Class SecurityMain
     End Sub
     Private Sub msi_File_Open_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles msi_File_Open.Click
         ShowProjectSelectionDialog()
+    End Sub
+
+    Private Sub msi_help_about_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles msi_help_about.Click
+        MessageBox.Show(Text & Environment.NewLine & My.Application.Info.Version.ToString(), Text)
     End Sub
 
     Private Sub msi_File_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles msi_File_Exit.Click
