@@ -40,7 +40,7 @@ Namespace MicroFour.StrataFrame.Data
             Return conn
         End Function
 
-        ''' <summary>Runs the command's SQL with its parameters on this source's database.</summary>
+        ''' <summary>The command's SQL and parameters as a command on this source's database.</summary>
         Private Function Translate(ByVal Command As DbCommand, ByVal Connection As SqliteConnection) As SqliteCommand
             Dim cmd As New SqliteCommand(Command.CommandText, Connection)
             For Each param As DbParameter In Command.Parameters

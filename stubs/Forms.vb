@@ -207,7 +207,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             Dim items As New List(Of KeyValuePair(Of String, Object))
             Dim settings As ListPopulationSettings = PopulationDataSourceSettings
             If PopulationType = ListPopulationType.Enum Then
-                For Each value As Object In [Enum].GetValues(Localization.FindType(PopulationEnumName))
+                For Each value As Object In [Enum].GetValues(ListPopulationSettings.FindType(PopulationEnumName))
                     items.Add(New KeyValuePair(Of String, Object)(value.ToString(), value))
                 Next
             Else

@@ -37,11 +37,6 @@ Namespace MicroFour.StrataFrame.UI
             Return If(_Texts.TryGetValue(Key, text), text, Key)
         End Function
 
-        ''' <summary>A type of any loaded assembly by its full name.</summary>
-        Friend Shared Function FindType(ByVal TypeName As String) As Type
-            Return AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetType(TypeName)).First(Function(t) t IsNot Nothing)
-        End Function
-
     End Class
 
     Public Class PopulationParameter
@@ -64,13 +59,18 @@ Namespace MicroFour.StrataFrame.UI
         Public Property MethodToExecute As String
         Public Property ValueMember As String
 
+        ''' <summary>A type of any loaded assembly by its full name.</summary>
+        Friend Shared Function FindType(ByVal TypeName As String) As Type
+            Return AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetType(TypeName)).First(Function(t) t IsNot Nothing)
+        End Function
+
         ''' <summary>Creates the business object, lets the list set the method's parameters, runs the method and returns the rows.</summary>
         Friend Function Execute(ByVal OnPopulating As Action(Of ListPopulatingEventArgs)) As DataTable
             Dim parts() As String = MethodToExecute.Split(";"c)
             Dim e As New ListPopulatingEventArgs
             e.Parameters.AddRange(parts.Skip(1).Where(Function(t) t <> "").Select(Function(t) New PopulationParameter With {.ParameterType = Type.GetType(t)}))
             OnPopulating(e)
-            Using bo As BusinessLayer = CType(Activator.CreateInstance(Localization.FindType(BusinessObjectType)), BusinessLayer)
+            Using bo As BusinessLayer = CType(Activator.CreateInstance(FindType(BusinessObjectType)), BusinessLayer)
                 bo.GetType().GetMethod(parts(0), e.Parameters.Select(Function(p) p.ParameterType).ToArray()).Invoke(bo,
                     e.Parameters.Select(Function(p) Convert.ChangeType(p.Value, p.ParameterType)).ToArray())
                 Return bo.CurrentDataTable
