@@ -117,6 +117,7 @@ Public Class SecurityDialog
 
     Private Sub cmdProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdProperties.Click
         _ShowProjectProperties(_ProjectPK)
+        ShowTitle()
     End Sub
 
     Private Sub lstPermissions_ListPopulating(ByVal e As MicroFour.StrataFrame.UI.ListPopulatingEventArgs) Handles lstPermissions.ListPopulating

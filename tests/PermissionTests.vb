@@ -8,7 +8,7 @@ Public Class PermissionTests
     Private ReadOnly _Window As SecurityDialog = OpenProject("Alpha")
 
     Private Function Row(ByVal PermissionPK As Integer) As Object
-        Return Sql("SELECT pm_sproj_pk || '|' || pm_Category || '|' || pm_Key || '|' || pm_Description || '|' || pm_BlockedAction || '|' || pm_BlockedMsgOrKey FROM SFSPermissions WHERE pm_pk = " & PermissionPK)
+        Return Sql("SELECT pm_sproj_pk || '|' || pm_Category || '|' || pm_Key || '|' || pm_Description || '|' || pm_BlockedAction || '|' || pm_BlockedMsgOrKey FROM SFSPermissions WHERE pm_pk = @p0", PermissionPK)
     End Function
 
     Private Function Selected() As String

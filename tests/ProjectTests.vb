@@ -146,7 +146,7 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
-    Public Sub ProjectProperties_SaveSetsTheKeysAndRebuildsTheButton()
+    Public Sub ProjectProperties_SaveSetsTheKeysAndRebuildsTheButtonAndTitle()
         AddProject("Alpha")
         Dim objWindow As SecurityDialog = OpenProject("Alpha")
         WhenShown(Of ProjectDialog)(Sub(d)
@@ -158,6 +158,7 @@ Public Class ProjectTests
         Dim key() As Byte = SecurityBasics.UserAuthenticationKey, vector() As Byte = SecurityBasics.UserAuthenticationVector
         Assert.Equal("Alpha2|newkey", Sql("SELECT sproj_Name || '|' || sproj_SecurityKey FROM SFSProjects"))
         Assert.Equal({"|", "Alpha2"}, ToolbarTexts)
+        Assert.Equal("Alpha2", objWindow.Text)
         SecurityBasics.SetSecurityKeyAndVectorForUserAuthentication("otherkey")
         Assert.NotEqual(key, SecurityBasics.UserAuthenticationKey)
         SecurityBasics.SetSecurityKeyAndVectorForUserAuthentication("newkey")

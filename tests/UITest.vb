@@ -31,25 +31,28 @@ Public MustInherit Class UITest
         Return "Data Source=" & Folder & ";Initial Catalog=Security"
     End Function
 
-    ''' <summary>Runs SQL on the database in a folder and returns the first value it selects.</summary>
-    Protected Shared Function Exec(ByVal Folder As String, ByVal Sql As String) As Object
+    ''' <summary>Runs SQL on the database in a folder, with Values as @p0, @p1, ..., and returns the first value it selects.</summary>
+    Protected Shared Function Exec(ByVal Folder As String, ByVal Sql As String, ByVal ParamArray Values() As Object) As Object
         Using conn As New SqliteConnection("Data Source=" & Path.Combine(Folder, "Security")), cmd As New SqliteCommand(Sql, conn)
+            For i As Integer = 0 To Values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, Values(i))
+            Next
             conn.Open()
             Return cmd.ExecuteScalar()
         End Using
     End Function
 
-    Protected Function Sql(ByVal Text As String) As Object
-        Return Exec(Folder, Text)
+    Protected Function Sql(ByVal Text As String, ByVal ParamArray Values() As Object) As Object
+        Return Exec(Folder, Text, Values)
     End Function
 
     Protected Function AddProject(ByVal Name As String) As Integer
-        Return CInt(Sql("INSERT INTO SFSProjects (sproj_Name) VALUES ('" & Name & "'); SELECT last_insert_rowid()"))
+        Return CInt(Sql("INSERT INTO SFSProjects (sproj_Name) VALUES (@p0); SELECT last_insert_rowid()", Name))
     End Function
 
     Protected Function AddPermission(ByVal ProjectPK As Integer, ByVal Category As String, ByVal Key As String) As Integer
-        Return CInt(Sql("INSERT INTO SFSPermissions (pm_sproj_pk, pm_Category, pm_Key, pm_Description, pm_BlockedMsgOrKey) VALUES (" &
-                        ProjectPK & ", '" & Category & "', '" & Key & "', 'About " & Key & "', 'Denied'); SELECT last_insert_rowid()"))
+        Return CInt(Sql("INSERT INTO SFSPermissions (pm_sproj_pk, pm_Category, pm_Key, pm_Description, pm_BlockedMsgOrKey) VALUES (@p0, @p1, @p2, @p3, 'Denied'); SELECT last_insert_rowid()",
+                        ProjectPK, Category, Key, "About " & Key))
     End Function
 
     Protected Function StartMain() As SecurityMain
