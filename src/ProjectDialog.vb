@@ -33,11 +33,10 @@ Public Class ProjectDialog
 
 #Region " Properties "
 
-    Public ReadOnly Property SelectedPrimaryKey() As Int16
+    Public ReadOnly Property SelectedPrimaryKey() As Integer
         Get
-            ' CShort throws OverflowException for keys above 32767. This returns zero until a save
-            ' succeeds.
-            Return CShort(_SelectedPrimaryKey)
+            ' This returns zero until a save succeeds.
+            Return _SelectedPrimaryKey
         End Get
     End Property
 

@@ -45,6 +45,18 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
+    Public Sub NewProject_KeyAbove32767OpensItsWindow()
+        Sql("INSERT INTO sqlite_sequence (name, seq) VALUES (@p0, @p1)", "SFSProjects", 40000)
+        StartMain()
+        WhenShown(Of ProjectDialog)(Sub(d)
+                                        d.txtName.Text = "Alpha"
+                                        d.cmdSave.PerformClick()
+                                    End Sub)
+        Main.msi_File_New.PerformClick()
+        Assert.Equal(40001, Windows.Single().ProjectPK)
+    End Sub
+
+    <Fact>
     Public Sub NewProject_EmptyNameIsRefusedAndCancelStoresNothing()
         StartMain()
         Dim stayedOpen As Boolean
