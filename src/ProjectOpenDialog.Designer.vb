@@ -76,9 +76,9 @@ Partial Class ProjectOpenDialog
         ListViewPopulationSettings1.DisplayFieldNames.AddRange(New String() {"sproj_Name"})
         ListViewPopulationSettings1.DropDownFormatString = ""
         ListViewPopulationColumn1.FormatString = ""
-        ListViewPopulationColumn1.PopulationType = CType(0, MicroFour.StrataFrame.UI.ListViewColumnPopulationType)
+        ListViewPopulationColumn1.PopulationType = MicroFour.StrataFrame.UI.ListViewColumnPopulationType.FormatString
         ListViewPopulationColumn2.FormatString = "{0}"
-        ListViewPopulationColumn2.PopulationType = CType(0, MicroFour.StrataFrame.UI.ListViewColumnPopulationType)
+        ListViewPopulationColumn2.PopulationType = MicroFour.StrataFrame.UI.ListViewColumnPopulationType.FormatString
         ListViewPopulationSettings1.FormatColumns.AddRange(New MicroFour.StrataFrame.UI.ListViewPopulationColumn() {ListViewPopulationColumn1, ListViewPopulationColumn2})
         ListViewPopulationSettings1.FormatString = "{0}"
         ListViewPopulationSettings1.MethodToExecute = "FillAll;"
@@ -167,7 +167,7 @@ Partial Class ProjectOpenDialog
         Me.Projects.ParentContainer = Me
         Me.Projects.RowVersionOrTimestampColumn = "sproj_Version"
         Me.Projects.SynchronizingObject = Me
-        Me.Projects.UpdateConcurrencyType = CType(4, MicroFour.StrataFrame.Data.ConcurrencyTypeOptions)
+        Me.Projects.UpdateConcurrencyType = MicroFour.StrataFrame.Data.ConcurrencyTypeOptions.TimestampOrRowVersion
         '
         'ThemedPanel1
         '
@@ -193,10 +193,10 @@ Partial Class ProjectOpenDialog
         Me.ThemedGroupBox1.ParentContainer = Me
         Me.ThemedGroupBox1.Size = New System.Drawing.Size(381, 328)
         Me.ThemedGroupBox1.TabIndex = 2
-        Me.ThemedGroupBox1.ThemeSupport = CType(1, MicroFour.StrataFrame.UI.Windows.Forms.ApplicationThemeSupport)
+        Me.ThemedGroupBox1.ThemeSupport = MicroFour.StrataFrame.UI.Windows.Forms.ApplicationThemeSupport.ExcludedComponents
         Me.ThemedGroupBox1.Title = "Available Projects"
         Me.ThemedGroupBox1.TitleHeadingGradientBegin = System.Drawing.SystemColors.GradientInactiveCaption
-        Me.ThemedGroupBox1.TitleStyle = CType(0, MicroFour.StrataFrame.UI.ThemedGroupBoxTitleType)
+        Me.ThemedGroupBox1.TitleStyle = MicroFour.StrataFrame.UI.ThemedGroupBoxTitleType.Text
         Me.ThemedGroupBox1.TitleTextColor = System.Drawing.SystemColors.ActiveCaptionText
         Me.ThemedGroupBox1.TransparentBackground = False
         '
