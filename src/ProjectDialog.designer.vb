@@ -29,14 +29,14 @@ Partial Class ProjectDialog
         Me.txtDesc = New MicroFour.StrataFrame.UI.Windows.Forms.Textbox
         Me.cmdSave = New MicroFour.StrataFrame.UI.Windows.Forms.Button
         Me.cmdCancel = New MicroFour.StrataFrame.UI.Windows.Forms.Button
-        Me.Textbox1 = New MicroFour.StrataFrame.UI.Windows.Forms.Textbox
+        Me.txtSecurityKey = New MicroFour.StrataFrame.UI.Windows.Forms.Textbox
         Me.Label3 = New MicroFour.StrataFrame.UI.Windows.Forms.Label
         Me.ThemedPanel1 = New MicroFour.StrataFrame.UI.Windows.Forms.ThemedPanel
-        Me.gbAuditing = New MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
+        Me.gbProjectInformation = New MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
         Me.ThemedGroupBox1 = New MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
         Me.ThemedPanel1.SuspendLayout()
-        CType(Me.gbAuditing, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.gbAuditing.SuspendLayout()
+        CType(Me.gbProjectInformation, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gbProjectInformation.SuspendLayout()
         CType(Me.ThemedGroupBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ThemedGroupBox1.SuspendLayout()
         Me.SuspendLayout()
@@ -132,17 +132,17 @@ Partial Class ProjectDialog
         Me.cmdCancel.TabIndex = 3
         Me.cmdCancel.Text = "&Cancel"
         '
-        'Textbox1
+        'txtSecurityKey
         '
-        Me.Textbox1.BindingEditable = True
-        Me.Textbox1.BindingField = "sproj_SecurityKey"
-        Me.Textbox1.BusinessObject = Me.Projects
-        Me.Textbox1.BusinessObjectEvaluated = True
-        Me.Textbox1.Location = New System.Drawing.Point(134, 22)
-        Me.Textbox1.MaxLength = 30
-        Me.Textbox1.Name = "Textbox1"
-        Me.Textbox1.Size = New System.Drawing.Size(250, 20)
-        Me.Textbox1.TabIndex = 1
+        Me.txtSecurityKey.BindingEditable = True
+        Me.txtSecurityKey.BindingField = "sproj_SecurityKey"
+        Me.txtSecurityKey.BusinessObject = Me.Projects
+        Me.txtSecurityKey.BusinessObjectEvaluated = True
+        Me.txtSecurityKey.Location = New System.Drawing.Point(134, 22)
+        Me.txtSecurityKey.MaxLength = 30
+        Me.txtSecurityKey.Name = "txtSecurityKey"
+        Me.txtSecurityKey.Size = New System.Drawing.Size(250, 20)
+        Me.txtSecurityKey.TabIndex = 1
         '
         'Label3
         '
@@ -159,7 +159,7 @@ Partial Class ProjectDialog
         'ThemedPanel1
         '
         Me.ThemedPanel1.Controls.Add(Me.ThemedGroupBox1)
-        Me.ThemedPanel1.Controls.Add(Me.gbAuditing)
+        Me.ThemedPanel1.Controls.Add(Me.gbProjectInformation)
         Me.ThemedPanel1.Controls.Add(Me.cmdSave)
         Me.ThemedPanel1.Controls.Add(Me.cmdCancel)
         Me.ThemedPanel1.Dock = System.Windows.Forms.DockStyle.Fill
@@ -169,29 +169,29 @@ Partial Class ProjectDialog
         Me.ThemedPanel1.Size = New System.Drawing.Size(414, 331)
         Me.ThemedPanel1.TabIndex = 4
         '
-        'gbAuditing
+        'gbProjectInformation
         '
-        Me.gbAuditing.Controls.Add(Me.Label2)
-        Me.gbAuditing.Controls.Add(Me.Label1)
-        Me.gbAuditing.Controls.Add(Me.txtDesc)
-        Me.gbAuditing.Controls.Add(Me.txtName)
-        Me.gbAuditing.FillBody = False
-        Me.gbAuditing.Location = New System.Drawing.Point(6, 66)
-        Me.gbAuditing.Name = "gbAuditing"
-        Me.gbAuditing.ParentContainer = Me
-        Me.gbAuditing.Size = New System.Drawing.Size(401, 151)
-        Me.gbAuditing.TabIndex = 0
-        Me.gbAuditing.ThemeSupport = MicroFour.StrataFrame.UI.Windows.Forms.ApplicationThemeSupport.UseThemedControl
-        Me.gbAuditing.Title = "Project Information"
-        Me.gbAuditing.TitleHeadingGradientBegin = System.Drawing.SystemColors.GradientInactiveCaption
-        Me.gbAuditing.TitleStyle = MicroFour.StrataFrame.UI.ThemedGroupBoxTitleType.Text
-        Me.gbAuditing.TitleTextColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.gbAuditing.TransparentBackground = False
+        Me.gbProjectInformation.Controls.Add(Me.Label2)
+        Me.gbProjectInformation.Controls.Add(Me.Label1)
+        Me.gbProjectInformation.Controls.Add(Me.txtDesc)
+        Me.gbProjectInformation.Controls.Add(Me.txtName)
+        Me.gbProjectInformation.FillBody = False
+        Me.gbProjectInformation.Location = New System.Drawing.Point(6, 66)
+        Me.gbProjectInformation.Name = "gbProjectInformation"
+        Me.gbProjectInformation.ParentContainer = Me
+        Me.gbProjectInformation.Size = New System.Drawing.Size(401, 151)
+        Me.gbProjectInformation.TabIndex = 0
+        Me.gbProjectInformation.ThemeSupport = MicroFour.StrataFrame.UI.Windows.Forms.ApplicationThemeSupport.UseThemedControl
+        Me.gbProjectInformation.Title = "Project Information"
+        Me.gbProjectInformation.TitleHeadingGradientBegin = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.gbProjectInformation.TitleStyle = MicroFour.StrataFrame.UI.ThemedGroupBoxTitleType.Text
+        Me.gbProjectInformation.TitleTextColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.gbProjectInformation.TransparentBackground = False
         '
         'ThemedGroupBox1
         '
         Me.ThemedGroupBox1.Controls.Add(Me.Label3)
-        Me.ThemedGroupBox1.Controls.Add(Me.Textbox1)
+        Me.ThemedGroupBox1.Controls.Add(Me.txtSecurityKey)
         Me.ThemedGroupBox1.FillBody = False
         Me.ThemedGroupBox1.Location = New System.Drawing.Point(6, 223)
         Me.ThemedGroupBox1.Name = "ThemedGroupBox1"
@@ -225,9 +225,9 @@ Partial Class ProjectDialog
         Me.PrimaryBusinessObject = Me.Projects
         Me.Text = ChrW(160)
         Me.ThemedPanel1.ResumeLayout(False)
-        CType(Me.gbAuditing, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.gbAuditing.ResumeLayout(False)
-        Me.gbAuditing.PerformLayout()
+        CType(Me.gbProjectInformation, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gbProjectInformation.ResumeLayout(False)
+        Me.gbProjectInformation.PerformLayout()
         CType(Me.ThemedGroupBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ThemedGroupBox1.ResumeLayout(False)
         Me.ThemedGroupBox1.PerformLayout()
@@ -242,9 +242,9 @@ Partial Class ProjectDialog
     Friend WithEvents cmdCancel As MicroFour.StrataFrame.UI.Windows.Forms.Button
     Friend WithEvents cmdSave As MicroFour.StrataFrame.UI.Windows.Forms.Button
     Friend WithEvents Projects As MicroFour.StrataFrame.Security.BusinessObjects.SFSProjectsBO
-    Friend WithEvents Textbox1 As MicroFour.StrataFrame.UI.Windows.Forms.Textbox
+    Friend WithEvents txtSecurityKey As MicroFour.StrataFrame.UI.Windows.Forms.Textbox
     Friend WithEvents Label3 As MicroFour.StrataFrame.UI.Windows.Forms.Label
     Friend WithEvents ThemedPanel1 As MicroFour.StrataFrame.UI.Windows.Forms.ThemedPanel
     Friend WithEvents ThemedGroupBox1 As MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
-    Friend WithEvents gbAuditing As MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
+    Friend WithEvents gbProjectInformation As MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
 End Class

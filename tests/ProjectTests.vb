@@ -35,7 +35,7 @@ Public Class ProjectTests
         WhenShown(Of ProjectDialog)(Sub(d)
                                         d.txtName.Text = "Alpha"
                                         d.txtDesc.Text = "First"
-                                        d.Textbox1.Text = "key1"
+                                        d.txtSecurityKey.Text = "key1"
                                         d.cmdSave.PerformClick()
                                     End Sub)
         Main.msi_File_New.PerformClick()
@@ -163,7 +163,7 @@ Public Class ProjectTests
         Dim objWindow As SecurityDialog = OpenProject("Alpha")
         WhenShown(Of ProjectDialog)(Sub(d)
                                         d.txtName.Text = "Alpha2"
-                                        d.Textbox1.Text = "newkey"
+                                        d.txtSecurityKey.Text = "newkey"
                                         d.cmdSave.PerformClick()
                                     End Sub)
         objWindow.cmdProperties.PerformClick()
