@@ -88,7 +88,7 @@ Public Class PermissionEditor
 
     Private Sub SetMessageTextBoxStatus()
         If _FormLoaded Then
-            Dim SelectedDeniedAction As DeniedActions = CType(CInt(cboDeniedAction.SelectedValue), DeniedActions)
+            Dim SelectedDeniedAction As DeniedActions = CType(cboDeniedAction.SelectedValue, DeniedActions)
             If SelectedDeniedAction = DeniedActions.DisplayKeyBox Then
                 txtMessageOrKey.Enabled = True
                 ' Setting MaxLength does not shorten text already present, so longer text is

@@ -237,10 +237,10 @@ Public Class SecurityMain
             ' Expects SetConnections to leave at least one data source. The internal source reuses
             ' its server and credentials with another catalog, e.g. "Data Source=srv;Initial
             ' Catalog=Sec" becomes "Data Source=srv;Initial Catalog=StrataFrameInternal".
-            Dim newDB2 As New System.Data.SqlClient.SqlConnectionStringBuilder(DataBasics.DataSources(0).ConnectionString)
-            newDB2.InitialCatalog = "StrataFrameInternal"
+            Dim objInternalConnection As New System.Data.SqlClient.SqlConnectionStringBuilder(DataBasics.DataSources(0).ConnectionString)
+            objInternalConnection.InitialCatalog = "StrataFrameInternal"
 
-            DataBasics.DataSources.Add(New SqlDataSourceItem("StrataFrameInternal", newDB2.ToString))
+            DataBasics.DataSources.Add(New SqlDataSourceItem("StrataFrameInternal", objInternalConnection.ToString))
 
         End If
 
